@@ -209,6 +209,165 @@ Partial Public Class XISCKER_ASM
     End Function
 
     ''' <summary>
+    ''' Returns the opcode of a mnemonic in an addressing mode as one byte of hex text, or "%" when
+    ''' the pair is not in the table. The modes are the names CiscAssemblyProcess gives: INH, IMM,
+    ''' DIR, EXT, REL, or X for the indexed form. Mnemonic and mode match whatever their case.
+    ''' </summary>
+    Function OpcodeToHEX(ByVal opr As String, ByVal AddressingMode As String) As String
+        'Use it function as OpcodeToHEX(opr, AddressingMode)
+        'Add new OPRcode here, with its codes in the modes IMM, DIR, X and EXT ("-" where the mode does not exist).
+        Dim Codes As String = "- - - -"
+        OpcodeToHEX = "%"
+        opr = UCase(opr)
+        Select Case UCase(AddressingMode)
+            Case "INH"
+                Select Case opr
+                    Case "NOP" : OpcodeToHEX = "01"
+                    Case "LSRD" : OpcodeToHEX = "04"
+                    Case "ASLD" : OpcodeToHEX = "05"
+                    Case "TAP" : OpcodeToHEX = "06"
+                    Case "TPA" : OpcodeToHEX = "07"
+                    Case "INX" : OpcodeToHEX = "08"
+                    Case "DEX" : OpcodeToHEX = "09"
+                    Case "CLV" : OpcodeToHEX = "0A"
+                    Case "SEV" : OpcodeToHEX = "0B"
+                    Case "CLC" : OpcodeToHEX = "0C"
+                    Case "SEC" : OpcodeToHEX = "0D"
+                    Case "CLI" : OpcodeToHEX = "0E"
+                    Case "SEI" : OpcodeToHEX = "0F"
+                    Case "SBA" : OpcodeToHEX = "10"
+                    Case "CBA" : OpcodeToHEX = "11"
+                    Case "TAB" : OpcodeToHEX = "16"
+                    Case "TBA" : OpcodeToHEX = "17"
+                    Case "DAA" : OpcodeToHEX = "19"
+                    Case "ABA" : OpcodeToHEX = "1B"
+                    Case "TSX" : OpcodeToHEX = "30"
+                    Case "INS" : OpcodeToHEX = "31"
+                    Case "PULA" : OpcodeToHEX = "32"
+                    Case "PULB" : OpcodeToHEX = "33"
+                    Case "DES" : OpcodeToHEX = "34"
+                    Case "TXS" : OpcodeToHEX = "35"
+                    Case "PSHA" : OpcodeToHEX = "36"
+                    Case "PSHB" : OpcodeToHEX = "37"
+                    Case "PULX" : OpcodeToHEX = "38"
+                    Case "RTS" : OpcodeToHEX = "39"
+                    Case "ABX" : OpcodeToHEX = "3A"
+                    Case "RTI" : OpcodeToHEX = "3B"
+                    Case "PSHX" : OpcodeToHEX = "3C"
+                    Case "MUL" : OpcodeToHEX = "3D"
+                    Case "WAI" : OpcodeToHEX = "3E"
+                    Case "SWI" : OpcodeToHEX = "3F"
+                    Case "NEGA" : OpcodeToHEX = "40"
+                    Case "COMA" : OpcodeToHEX = "43"
+                    Case "LSRA" : OpcodeToHEX = "44"
+                    Case "RORA" : OpcodeToHEX = "46"
+                    Case "ASRA" : OpcodeToHEX = "47"
+                    Case "ASLA" : OpcodeToHEX = "48"
+                    Case "ROLA" : OpcodeToHEX = "49"
+                    Case "DECA" : OpcodeToHEX = "4A"
+                    Case "INCA" : OpcodeToHEX = "4C"
+                    Case "TSTA" : OpcodeToHEX = "4D"
+                    Case "CLRA" : OpcodeToHEX = "4F"
+                    Case "NEGB" : OpcodeToHEX = "50"
+                    Case "COMB" : OpcodeToHEX = "53"
+                    Case "LSRB" : OpcodeToHEX = "54"
+                    Case "RORB" : OpcodeToHEX = "56"
+                    Case "ASRB" : OpcodeToHEX = "57"
+                    Case "ASLB" : OpcodeToHEX = "58"
+                    Case "ROLB" : OpcodeToHEX = "59"
+                    Case "DECB" : OpcodeToHEX = "5A"
+                    Case "INCB" : OpcodeToHEX = "5C"
+                    Case "TSTB" : OpcodeToHEX = "5D"
+                    Case "CLRB" : OpcodeToHEX = "5F"
+                End Select
+                Exit Function
+            Case "REL"
+                Select Case opr
+                    Case "BRA" : OpcodeToHEX = "20"
+                    Case "BRN" : OpcodeToHEX = "21"
+                    Case "BHI" : OpcodeToHEX = "22"
+                    Case "BLS" : OpcodeToHEX = "23"
+                    Case "BCC" : OpcodeToHEX = "24"
+                    Case "BCS" : OpcodeToHEX = "25"
+                    Case "BNE" : OpcodeToHEX = "26"
+                    Case "BEQ" : OpcodeToHEX = "27"
+                    Case "BVC" : OpcodeToHEX = "28"
+                    Case "BVS" : OpcodeToHEX = "29"
+                    Case "BPL" : OpcodeToHEX = "2A"
+                    Case "BMI" : OpcodeToHEX = "2B"
+                    Case "BGE" : OpcodeToHEX = "2C"
+                    Case "BLT" : OpcodeToHEX = "2D"
+                    Case "BGT" : OpcodeToHEX = "2E"
+                    Case "BLE" : OpcodeToHEX = "2F"
+                    Case "BSR" : OpcodeToHEX = "8D"
+                    Case "DABNZ" : OpcodeToHEX = "12"
+                    Case "DBBNZ" : OpcodeToHEX = "13"
+                    Case "BIL" : OpcodeToHEX = "14"
+                    Case "BIH" : OpcodeToHEX = "15"
+                    Case "BHCC" : OpcodeToHEX = "18"
+                    Case "BHCS" : OpcodeToHEX = "1A"
+                End Select
+                Exit Function
+        End Select
+        Select Case opr
+            Case "SUBA" : Codes = "80 90 A0 B0"
+            Case "CMPA" : Codes = "81 91 A1 B1"
+            Case "SBCA" : Codes = "82 92 A2 B2"
+            Case "SUBD" : Codes = "83 93 A3 B3"
+            Case "ANDA" : Codes = "84 94 A4 B4"
+            Case "BITA" : Codes = "85 95 A5 B5"
+            Case "LDAA" : Codes = "86 96 A6 B6"
+            Case "STAA" : Codes = "- 97 A7 B7"
+            Case "EORA" : Codes = "88 98 A8 B8"
+            Case "ADCA" : Codes = "89 99 A9 B9"
+            Case "ORAA" : Codes = "8A 9A AA BA"
+            Case "ADDA" : Codes = "8B 9B AB BB"
+            Case "CPX" : Codes = "8C 9C AC BC"
+            Case "JSR" : Codes = "- 9D AD BD"
+            Case "LDS" : Codes = "8E 9E AE BE"
+            Case "STS" : Codes = "- 9F AF BF"
+            Case "SUBB" : Codes = "C0 D0 E0 F0"
+            Case "CMPB" : Codes = "C1 D1 E1 F1"
+            Case "SBCB" : Codes = "C2 D2 E2 F2"
+            Case "ADDD" : Codes = "C3 D3 E3 F3"
+            Case "ANDB" : Codes = "C4 D4 E4 F4"
+            Case "BITB" : Codes = "C5 D5 E5 F5"
+            Case "LDAB" : Codes = "C6 D6 E6 F6"
+            Case "STAB" : Codes = "- D7 E7 F7"
+            Case "EORB" : Codes = "C8 D8 E8 F8"
+            Case "ADCB" : Codes = "C9 D9 E9 F9"
+            Case "ORAB" : Codes = "CA DA EA FA"
+            Case "ADDB" : Codes = "CB DB EB FB"
+            Case "LDD" : Codes = "CC DC EC FC"
+            Case "STD" : Codes = "- DD ED FD"
+            Case "LDX" : Codes = "CE DE EE FE"
+            Case "STX" : Codes = "- DF EF FF"
+            Case "NEG" : Codes = "- - 60 70"
+            Case "COM" : Codes = "- - 63 73"
+            Case "LSR" : Codes = "- - 64 74"
+            Case "ROR" : Codes = "- - 66 76"
+            Case "ASR" : Codes = "- - 67 77"
+            Case "ASL" : Codes = "- - 68 78"
+            Case "LSL" : Codes = "- - 68 78"
+            Case "ROL" : Codes = "- - 69 79"
+            Case "DEC" : Codes = "- - 6A 7A"
+            Case "INC" : Codes = "- - 6C 7C"
+            Case "TST" : Codes = "- - 6D 7D"
+            Case "JMP" : Codes = "- - 6E 7E"
+            Case "CLR" : Codes = "- - 6F 7F"
+            Case "BCLR" : Codes = "- - 61 71"
+            Case "BSET" : Codes = "- - 62 72"
+            Case "MOV" : Codes = "- - 65 75"
+            Case "AIS" : Codes = "1C - - -"
+            Case "AIX" : Codes = "1D - - -"
+            Case "CPD" : Codes = "1E - - -"
+        End Select
+        ' The column of the mode; an unknown mode, such as "%", gives -1 and so "%".
+        Dim Column As Integer = Array.IndexOf({"IMM", "DIR", "X", "EXT"}, UCase(AddressingMode))
+        If Column >= 0 AndAlso Split(Codes, " ")(Column) <> "-" Then OpcodeToHEX = Split(Codes, " ")(Column)
+    End Function
+
+    ''' <summary>
     ''' Returns the code lines as a String array, or the String "%" when there are none, so callers
     ''' must check which one came back. Tabs become spaces and each line is trimmed before it is
     ''' classified.
@@ -328,7 +487,7 @@ Partial Public Class XISCKER_ASM
                 Try
                     ' If the conversion fails, OffsetAddress keeps its previous value, and that
                     ' old value is the one shown in the error text.
-                    OffsetAddress = NumericalBase(text, True)
+                    OffsetAddress = Convert.ToInt16(NumericalBase(text, True), 16)
                 Catch ex As Exception
                     TextBox_Error.Text += vbNewLine & "Operand " & OffsetAddress & " is not a proper value"
                     ErrorCounter += 1
