@@ -1,5 +1,3 @@
-Imports XISCKER_IDE
-
 ' The main window's jobs, through XISCKER_ASM as the program builds it.
 Public Class AssemblerTests
 

@@ -1,5 +1,3 @@
-Imports XISCKER_IDE
-
 ' The Programmer, opened from the main window's default instance, running Command.bat through
 ' stubs/Shell.vb and the FPGA-tool stand-ins in stubs/fpga.
 Public Class ProgrammerTests
@@ -48,6 +46,13 @@ Public Class ProgrammerTests
         Assert.Contains("Error: quartus_map: project missing.qpf does not exist", Main.TextBox_Error.Text)
         Assert.Contains("Error: quartus_pgm: programming file missing.sof does not exist", Main.TextBox_Error.Text)
         Assert.DoesNotContain("was successful", Main.TextBox_Error.Text)
+
+        File.WriteAllText(Path.Combine(WorkSpace, "top.qpf"), "")
+        Programmer = OpenProgrammer(True, Path.Combine(WorkSpace, "top"))
+        Programmer.ComboBox_Cable.Text = "ByteBlaster"
+        Program(Programmer)
+        Assert.Equal({"", "Error: quartus_pgm: cable ByteBlaster is not available"}, Lines(Main.TextBox_Error.Text))
+        Assert.Contains("Info: quartus_asm was successful", Main.TextBox_System.Text)
     End Sub
 
     <Fact>
