@@ -364,7 +364,7 @@ Partial Public Class XISCKER_ASM
         End Select
         ' The column of the mode; an unknown mode, such as "%", gives -1 and so "%".
         Dim Column As Integer = Array.IndexOf({"IMM", "DIR", "X", "EXT"}, UCase(AddressingMode))
-        If Column >= 0 AndAlso Split(Codes, " ")(Column) <> "-" Then OpcodeToHEX = Split(Codes, " ")(Column)
+        If Column >= 0 Then OpcodeToHEX = Replace(Split(Codes, " ")(Column), "-", "%")
     End Function
 
     ''' <summary>
