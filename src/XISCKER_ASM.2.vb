@@ -14,8 +14,10 @@ Partial Public Class XISCKER_ASM
     End Sub
     Private Sub LoadWorkSpace()
         FolderBrowserDialog_WorkSpace.Description = " Select your Work Space Folder "
-        FolderBrowserDialog_WorkSpace.ShowDialog()
-        WorkSpaceFolder = FolderBrowserDialog_WorkSpace.SelectedPath
+        ' Cancel keeps the workspace in use. While there is none, the folder is asked for again.
+        Do
+            If FolderBrowserDialog_WorkSpace.ShowDialog() = DialogResult.OK Then WorkSpaceFolder = FolderBrowserDialog_WorkSpace.SelectedPath
+        Loop Until IO.Directory.Exists(WorkSpaceFolder)
         ToolTextBox_WorkSpace.Text = WorkSpaceFolder
         ' The sys subfolder must exist before SaveAsmSession writes LastAsmSession.bak into it.
         If Not IO.Directory.Exists(WorkSpaceFolder & "\sys") Then
@@ -92,9 +94,10 @@ Partial Public Class XISCKER_ASM
     Private Sub XISCKER_ASM_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' ReadFile throws when the file does not exist, which sends the first run into the
-            ' catch.
+            ' catch. A workspace whose sys folder is gone, deleted or moved, is chosen there too.
             WorkSpaceFolder = ReadFile("C:\XISCKER\LastWorkSpaceFolder.txt")
             ToolTextBox_WorkSpace.Text = WorkSpaceFolder
+            If Not IO.Directory.Exists(WorkSpaceFolder & "\sys") Then Throw New IO.DirectoryNotFoundException(WorkSpaceFolder & "\sys")
         Catch ex As Exception
             If Not IO.Directory.Exists("C:\XISCKER") Then
                 My.Computer.FileSystem.CreateDirectory("C:\XISCKER")

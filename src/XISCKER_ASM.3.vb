@@ -125,9 +125,10 @@ Partial Public Class XISCKER_ASM
     Private Sub NewBlankFileToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NewBlankFileToolStripMenuItem.Click
         Dim ans As DialogResult = MessageBox.Show("Do you want to save your changes?", "Save Changes", MessageBoxButtons.YesNoCancel)
         ' Yes saves and then clears, No clears without saving, and Cancel leaves everything
-        ' unchanged.
+        ' unchanged. So does Yes when a save dialog is cancelled and a file still has no name.
         If ans = Windows.Forms.DialogResult.Yes Then
             SaveFileSubroutine(FileNameMemory, FileNameAssembler)
+            If FileNameMemory = "" Or FileNameAssembler = "" Then Exit Sub
         ElseIf ans = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
@@ -410,10 +411,10 @@ Partial Public Class XISCKER_ASM
                 'first, call directives function
                 directivestext = directives(text(i))
                 If directivestext <> "" Then
-                    txt = Split(directivestext, vbNewLine)
+                    ' Included lines are trimmed and filtered, and their directives run, as here.
+                    txt = TrimLinesWhithoutOperations(Split(directivestext, vbNewLine))
                     ' The directive line was already left out of the first count, so growing by
-                    ' exactly txt.Length keeps pos equal to phyCode.Length at the end. Included
-                    ' lines are copied as they are, without trimming or filtering.
+                    ' exactly txt.Length keeps pos equal to phyCode.Length at the end.
                     ReDim Preserve phyCode(UBound(phyCode) + txt.Length)
                     For k As Integer = 0 To txt.Length - 1
                         phyCode(pos) = txt(k)
@@ -485,11 +486,11 @@ Partial Public Class XISCKER_ASM
                 updateEQUarray(text, operand)
             Case ".ORG" ' indicates where initializes data or code
                 Try
-                    ' If the conversion fails, OffsetAddress keeps its previous value, and that
-                    ' old value is the one shown in the error text.
+                    ' If the conversion fails, OffsetAddress keeps its previous value, and the
+                    ' error text shows the operand.
                     OffsetAddress = Convert.ToInt16(NumericalBase(text, True), 16)
                 Catch ex As Exception
-                    TextBox_Error.Text += vbNewLine & "Operand " & OffsetAddress & " is not a proper value"
+                    TextBox_Error.Text += vbNewLine & "Operand " & text & " is not a proper value"
                     ErrorCounter += 1
                 End Try
             Case ".INCLUDE" ' includes files for asm complements
@@ -503,7 +504,8 @@ Partial Public Class XISCKER_ASM
                     For k As Integer = 0 To Lines.Length - 1
                         'Reading lib file data
                         text = SplitInstructionField(Lines(k), operand, " ", True, operand)
-                        updateEQUarray(text, operand)
+                        ' Blank lines define nothing.
+                        If text <> "" Then updateEQUarray(text, operand)
                     Next
                 ElseIf LCase(text) = "asm" Then
                     directives = ReadFile(WorkSpaceFolder & "\" & operand)

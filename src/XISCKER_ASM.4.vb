@@ -66,9 +66,9 @@ Partial Public Class XISCKER_ASM
     End Function
 
     ''' <summary>
-    ''' The last character picks the input base (h, b, o, otherwise decimal). The result is
-    ''' lowercase hex when Ciscker is set and decimal otherwise, so "1010b" gives "a" or "10". Text
-    ''' that does not convert is returned after the Replace instead of raising.
+    ''' The last character picks the input base (h, b, o in either case, otherwise decimal). The
+    ''' result is lowercase hex when Ciscker is set and decimal otherwise, so "1010b" gives "a" or
+    ''' "10". Text that does not convert, such as a label, is returned unchanged instead of raising.
     ''' </summary>
     Function NumericalBase(ByVal Number As String, ByVal Ciscker As Boolean)
 
@@ -82,14 +82,11 @@ Partial Public Class XISCKER_ASM
         End If
         Try
             If [Operator] = "h" Then
-                Number = Replace(Number, [Operator], "")
-                Return Convert.ToString(Convert.ToUInt16(Number, 16), i)
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 16), i)
             ElseIf [Operator] = "b" Then
-                Number = Replace(Number, [Operator], "")
-                Return Convert.ToString(Convert.ToUInt16(Number, 2), i)
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 2), i)
             ElseIf [Operator] = "o" Then
-                Number = Replace(Number, [Operator], "")
-                Return Convert.ToString(Convert.ToUInt16(Number, 8), i)
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 8), i)
             Else
                 Return Convert.ToString(Convert.ToUInt16(Number, 10), i)
             End If
@@ -145,6 +142,8 @@ Partial Public Class XISCKER_ASM
                         Else
                             AddressingModeName = "DIR" 'direct mode, one bytes operand 
                         End If
+                        ' The digits after $ are hex, and the suffix tells NumericalBase so below.
+                        OperandField &= "h"
                     Catch ex As Exception 'if the hex splitter screwpd it, it is an invalid operand 
                         ' A bad address operand is counted, but assembly goes on with the mode
                         ' still "%".
@@ -300,14 +299,14 @@ Partial Public Class XISCKER_ASM
                 ' 8-bit words, 32768 deep, hex radices. Addresses below OffsetAddress and from the
                 ' program end to 7FFF, the last of 32768, are zero-filled.
                 TextBox_MIF.Text = "WIDTH=8;" & vbNewLine & "DEPTH=32768;" & vbNewLine & "ADDRESS_RADIX=HEX;" & vbNewLine & "DATA_RADIX=HEX;" & vbNewLine & "CONTENT BEGIN" & vbNewLine
-                TextBox_MIF.Text &= "[" & Hex(0) & ".." & Hex(OffsetAddress - 1) & "]  :  00;" & vbNewLine
+                If OffsetAddress > 0 Then TextBox_MIF.Text &= "[" & Hex(0) & ".." & Hex(OffsetAddress - 1) & "]  :  00;" & vbNewLine
                 For counter = 0 To MemoryAddressCounter - 1
                     Try
                         ' A non-hex entry, such as an unresolved label, stops the listing and
                         ' marks "Build Fail". The closing range and END are still appended.
                         Convert.ToInt16(MachineCode(counter), 16)
                     Catch ex As Exception
-                        TextBox_Error.Text &= vbNewLine & "Operand " & OperandField & " at line " & counter & " is not a proper hex value"
+                        TextBox_Error.Text &= vbNewLine & "Operand " & MachineCode(counter) & " at address " & Hex(counter + OffsetAddress) & " is not a proper hex value"
                         TextBox_MIF.Text &= vbNewLine & vbNewLine & "Build Fail" & vbNewLine & vbNewLine
                         ErrorCounter += 1
                         Exit For

@@ -219,20 +219,23 @@ Public Class XISCKER_Observer
 	' Handles Data received by serial port and sends to display
 	Private Sub SerialPort_DataReceived(sender As System.Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
 
-		' CISCKER frames are 22 bytes long
-		If XISCKER_ASM.IsCISCKER Then
-			' Only the last complete frame in the buffer is decoded, and a partial frame stays
-			' queued for the next event. If no full frame was waiting, the array still holds the
-			' previous frame, and that frame is decoded again.
-			While SerialPort.BytesToRead >= 22
-				SerialPort.Read(Rx_Byte_Array, 0, 22)
-			End While
-		Else
-			' RISCKER frames are 26 bytes long
-			While SerialPort.BytesToRead >= 26
-				SerialPort.Read(Rx_Byte_Array, 0, 26)
-			End While
-		End If
+		' The lock keeps a frame from being read into the array while the window decodes it.
+		SyncLock Rx_Byte_Array
+			' CISCKER frames are 22 bytes long
+			If XISCKER_ASM.IsCISCKER Then
+				' Only the last complete frame in the buffer is decoded, and a partial frame stays
+				' queued for the next event. If no full frame was waiting, the array still holds the
+				' previous frame, and that frame is decoded again.
+				While SerialPort.BytesToRead >= 22
+					SerialPort.Read(Rx_Byte_Array, 0, 22)
+				End While
+			Else
+				' RISCKER frames are 26 bytes long
+				While SerialPort.BytesToRead >= 26
+					SerialPort.Read(Rx_Byte_Array, 0, 26)
+				End While
+			End If
+		End SyncLock
 
 		' Sends data received
 		Received_Data(Rx_Byte_Array)
@@ -256,21 +259,24 @@ Public Class XISCKER_Observer
 
 		' Handles Thread differences
 		If Me.InvokeRequired = True Then
-			' DataReceived runs off the UI thread, so controls may only be touched after Invoke.
-			' Invoke blocks the port thread until decoding finishes, so Rx_Byte_Array is not
-			' refilled mid-decode.
+			' DataReceived runs off the UI thread, so controls may only be touched through
+			' BeginInvoke. It does not wait for the window: closing the port waits for this thread,
+			' and a wait for the window there would hang both.
 			Dim d As New ThreadSafeCall(AddressOf Received_Data)
-			Me.Invoke(d, New Object() {DataIn})
-		Else
+			Me.BeginInvoke(d, New Object() {DataIn})
+			' A frame still queued when the port is closed is not shown.
+		ElseIf SerialPort.IsOpen Then
 
-			' CISCKER data decoder and Display
-			If XISCKER_ASM.IsCISCKER Then
-				CISCKER_DecodeandDisplay()
+			SyncLock Rx_Byte_Array
+				' CISCKER data decoder and Display
+				If XISCKER_ASM.IsCISCKER Then
+					CISCKER_DecodeandDisplay()
 
-				' RISCKER data decoder and Display
-			Else
-				RISCKER_DecodeandDisplay()
-			End If
+					' RISCKER data decoder and Display
+				Else
+					RISCKER_DecodeandDisplay()
+				End If
+			End SyncLock
 
 			' If Data Logging
 			If RecordPause_ToolStripBtn.Checked = True Then SaveLogFile()
@@ -434,7 +440,7 @@ Public Class XISCKER_Observer
 			' configuration setting.
 			SerialPort.Write(IPBytes, 0, 1)
 			SerialPort.Write(IPBytes, 1, 1)
-			SerialPort.Write(Conf_Byte)
+			SerialPort.Write({Conf_Byte}, 0, 1)
 		Catch ex As Exception
 			SystemSounds.Exclamation.Play()
 			MessageBox.Show("Data could not be sent. Verify the system connection and data format", "Port write error", MessageBoxButtons.OK, MessageBoxIcon.Error)

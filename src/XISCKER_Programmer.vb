@@ -50,7 +50,7 @@ Public Class XISCKER_Programmer
 
     ''' <summary>
     ''' Runs on every session save. It appends the current combo text to the list file of the
-    ''' selected vendor.
+    ''' selected vendor when the list does not hold it yet.
     ''' </summary>
     Private Sub UpdateItems()
         Dim src As String
@@ -60,28 +60,22 @@ Public Class XISCKER_Programmer
         tmp = Split(src, vbCrLf)
 
         If RadioButton_Altera.Checked Then
-            For k As Integer = 0 To tmp.Length - 1
-                If ComboBox_Family.Text <> tmp(k) Then
-                    XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", src & vbCrLf & ComboBox_Family.Text)
-                End If
-            Next
+            If Not tmp.Contains(ComboBox_Family.Text) Then
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", src & vbCrLf & ComboBox_Family.Text)
+            End If
 
             src = XISCKER_ASM.ReadFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item")
             tmp = Split(src, vbCrLf)
-            For k As Integer = 0 To tmp.Length - 1
-                If ComboBox_Cable.Text <> tmp(k) Then
-                    XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", src & vbCrLf & ComboBox_Cable.Text)
-                End If
-            Next
+            If Not tmp.Contains(ComboBox_Cable.Text) Then
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", src & vbCrLf & ComboBox_Cable.Text)
+            End If
 
         Else
             src = XISCKER_ASM.ReadFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item")
             tmp = Split(src, vbCrLf)
-            For k As Integer = 0 To tmp.Length - 1
-                If ComboBox_Family.Text <> tmp(k) Then
-                    XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", src & vbCrLf & ComboBox_Family.Text)
-                End If
-            Next
+            If Not tmp.Contains(ComboBox_Family.Text) Then
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", src & vbCrLf & ComboBox_Family.Text)
+            End If
         End If
 
 
@@ -118,6 +112,10 @@ Public Class XISCKER_Programmer
             Else
                 RadioButton_Xilinx.PerformClick()
             End If
+            ' The lists were loaded with their first entries selected: the saved family and cable
+            ' are selected again when the lists hold them.
+            If ComboBox_Family.Items.Contains(FamilyName) Then ComboBox_Family.Text = FamilyName
+            If ComboBox_Cable.Items.Contains(hwcable) Then ComboBox_Cable.Text = hwcable
 
             ' Update Memory starts checked, and only a saved "False" clears it. It is set before
             ' Compile Project because that box's handler forces it checked.
@@ -334,7 +332,8 @@ Public Class XISCKER_Programmer
 
         ' Wait is True with timeout -1, so the form blocks until the batch ends, with no time
         ' limit. ResultCmd.txt must be complete before GetErrorFromResultCmd reads it below.
-        Shell(XISCKER_ASM.WorkSpaceFolder & "\sys\Command.bat" & " > " & XISCKER_ASM.WorkSpaceFolder & "\sys\ResultCmd.txt", AppWinStyle.Hide, True, -1)
+        ' The paths are quoted, so a workspace path with spaces stays one word each.
+        Shell("""" & XISCKER_ASM.WorkSpaceFolder & "\sys\Command.bat"" > """ & XISCKER_ASM.WorkSpaceFolder & "\sys\ResultCmd.txt""", AppWinStyle.Hide, True, -1)
 
         SavePrgmSession()
 

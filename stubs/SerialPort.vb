@@ -75,10 +75,6 @@ Namespace Global.System.IO.Ports
             Output.Flush()
         End Sub
 
-        Public Sub Write(ByVal Text As String)
-            Write(System.Text.Encoding.ASCII.GetBytes(Text), 0, Text.Length)
-        End Sub
-
         Private Sub ReadLoop(ByVal State As Object)
             Dim Stream As System.IO.FileStream = State
             Dim Chunk(255) As Byte

@@ -74,6 +74,20 @@ Public Class AssemblerTests
     End Sub
 
     <Fact>
+    Public Sub StartAsksForTheWorkSpaceUntilOneIsChosen()
+        Dim WorkSpace As String = NewWorkSpace()
+        File.WriteAllText(Path.Combine("C:", "XISCKER", "LastWorkSpaceFolder.txt"), Path.Combine(WorkSpace, "moved"))
+        Dim Form As New XISCKER_ASM()
+        Form.FolderBrowserDialog_WorkSpace.SelectedPath = WorkSpace
+        ' The stored workspace is gone: the folder is asked for, Cancel asks again, OK takes it.
+        Assert.Equal(2, AnswerDialogs(Sub() Form.Show(), DialogResult.Cancel, DialogResult.OK).Count)
+        Assert.Equal(WorkSpace, XISCKER_ASM.WorkSpaceFolder)
+        Assert.Equal(WorkSpace, File.ReadAllText(Path.Combine("C:", "XISCKER", "LastWorkSpaceFolder.txt")))
+        Assert.True(File.Exists(Path.Combine(WorkSpace, "sys", "LastAsmSession.bak")))
+        Form.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub SavingAndOpeningWriteAndReadTheNamedFiles()
         Dim WorkSpace As String = NewWorkSpace()
         Dim Form As New XISCKER_ASM()
@@ -101,6 +115,9 @@ Public Class AssemblerTests
         Dim WorkSpace As String = NewWorkSpace()
         Dim Form As New XISCKER_ASM()
         Assemble(Form, "NOP")
+        ' Yes, and then both save dialogs cancelled: nothing was saved, so nothing is cleared.
+        Assert.Equal(3, AnswerDialogs(Sub() Form.NewBlankFileToolStripMenuItem.PerformClick(), DialogResult.Yes, DialogResult.Cancel).Count)
+        Assert.Equal("NOP", Form.TextBox_Assembler.Text)
         SetPrivate(Form, "FileNameAssembler", Path.Combine(WorkSpace, "a.ckr"))
         SetPrivate(Form, "FileNameMemory", Path.Combine(WorkSpace, "a.mif"))
         Form.TextBox_MemoryPath.Text = Path.Combine(WorkSpace, "a.mif")
@@ -123,7 +140,7 @@ Public Class AssemblerTests
             ".ORG 200h",
             "START: LDAA #COUNT",
             "STAA $80",
-            "LDAB $1000",
+            "LDAB $0100",
             "LDAA 5,X",
             "LOOP: DECA",
             "BNE LOOP",
@@ -133,8 +150,8 @@ Public Class AssemblerTests
         Assert.Equal({"WIDTH=8;", "DEPTH=32768;", "ADDRESS_RADIX=HEX;", "DATA_RADIX=HEX;", "CONTENT BEGIN",
                       "[0..1FF]  :  00;",
                       "200 : 86;", "201 : 05;",
-                      "202 : 97;", "203 : 50;",
-                      "204 : F6;", "205 : 03;", "206 : e8;",
+                      "202 : 97;", "203 : 80;",
+                      "204 : F6;", "205 : 01;", "206 : 00;",
                       "207 : A6;", "208 : 05;",
                       "209 : 4A;",
                       "20A : 26;", "20B : FD;",
@@ -144,6 +161,14 @@ Public Class AssemblerTests
                       "[212..7FFF]  :  00;", "END;"}, Lines(Form.TextBox_MIF.Text))
         Assert.EndsWith("Build Success", Form.TextBox_Summary.Text)
         Assert.Equal("Error (0)", Form.ErrorTab.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CisckerOperandsKeepTheirBaseFromAddressZero()
+        Dim Form As New XISCKER_ASM()
+        Assert.Empty(Assemble(Form, ".ORG 0" & vbLf & "LDAA #0AH" & vbLf & "BRA fetch" & vbLf & "fetch: NOP"))
+        Assert.Equal({"CONTENT BEGIN", "0 : 86;", "1 : 0a;", "2 : 20;", "3 : 00;", "4 : 01;", "[5..7FFF]  :  00;", "END;"},
+                     Lines(Form.TextBox_MIF.Text).Skip(4))
     End Sub
 
     <Fact>
@@ -177,12 +202,12 @@ Public Class AssemblerTests
     <Fact>
     Public Sub IncludeReadsLibAndAsmFilesFromTheWorkSpace()
         Dim WorkSpace As String = NewWorkSpace()
-        File.WriteAllText(Path.Combine(WorkSpace, "consts.lib"), "COUNT 07" & vbCrLf & "PORT 80")
-        File.WriteAllText(Path.Combine(WorkSpace, "part.asm"), "NOP" & vbCrLf & "INCA")
+        File.WriteAllText(Path.Combine(WorkSpace, "consts.lib"), "COUNT 07" & vbCrLf & vbCrLf & "PORT 80" & vbCrLf & vbCrLf)
+        File.WriteAllText(Path.Combine(WorkSpace, "part.asm"), "; the part" & vbCrLf & vbTab & "NOP" & vbCrLf & vbCrLf & "INCA" & vbCrLf)
         Dim Form As New XISCKER_ASM()
-        Assemble(Form, ".INCLUDE lib consts.lib" & vbLf & "LDAA #COUNT" & vbLf & ".INCLUDE asm part.asm" & vbLf & "STAA PORT")
+        Assert.Empty(Assemble(Form, ".INCLUDE lib consts.lib" & vbLf & "LDAA #COUNT" & vbLf & ".INCLUDE asm part.asm" & vbLf & "STAA PORT"))
         Dim Memory() As String = Lines(Form.TextBox_MIF.Text)
-        Assert.Equal({"86", "07", "01", "4C", "97", "50"}, Memory.Where(Function(Line) Line Like "### : *;").Select(Function(Line) Line.Substring(6, 2)))
+        Assert.Equal({"86", "07", "01", "4C", "97", "80"}, Memory.Where(Function(Line) Line Like "### : *;").Select(Function(Line) Line.Substring(6, 2)))
         Assert.EndsWith("Build Success", Form.TextBox_Summary.Text)
     End Sub
 End Class

@@ -2,7 +2,8 @@
 ' stubs/Shell.vb and the FPGA-tool stand-ins in stubs/fpga.
 Public Class ProgrammerTests
 
-    Private ReadOnly WorkSpace As String = NewWorkSpace()
+    ' A space in the workspace's path, as in many users' folders.
+    Private ReadOnly WorkSpace As String = NewWorkSpace("xiscker ")
     Private ReadOnly Bin As String = Path.Combine(RepoFolder(), "stubs", "fpga")
     Private ReadOnly Main As XISCKER_ASM = XISCKER_IDE.My.MyProject.Forms.XISCKER_ASM
 
@@ -75,17 +76,19 @@ Public Class ProgrammerTests
         Dim Project As String = Path.Combine(WorkSpace, "top")
         Dim Programmer As XISCKER_Programmer = OpenProgrammer(True, Project)
         Programmer.ComboBox_Family.Text = "MAX10"
+        Programmer.ComboBox_Cable.Text = "ByteBlaster"
         Programmer.CheckBox_CompileProject.Checked = False
         Program(Programmer)
-        Assert.Equal({"True", Bin, "MAX10", "USB-Blaster", Project, "True", "False"}, Lines(File.ReadAllText(Path.Combine(WorkSpace, "sys", "LastPrgmSession.bak"))))
-        Assert.Contains("MAX10", Lines(File.ReadAllText(Path.Combine(WorkSpace, "sys", "AlteraFamilyItems.item"))))
+        Assert.Equal({"True", Bin, "MAX10", "ByteBlaster", Project, "True", "False"}, Lines(File.ReadAllText(Path.Combine(WorkSpace, "sys", "LastPrgmSession.bak"))))
+        Assert.Equal({"CycloneIVE", "MAX10"}, Lines(File.ReadAllText(Path.Combine(WorkSpace, "sys", "AlteraFamilyItems.item"))))
         Assert.Contains("quartus_cdb", File.ReadAllText(Path.Combine(WorkSpace, "sys", "Command.bat")))
 
         Main.ToolButton_Programmer.PerformClick()
         Programmer = XISCKER_IDE.My.MyProject.Forms.XISCKER_Programmer
         Assert.Equal(Project, Programmer.TextBox_ProjectName.Text)
         Assert.Equal(Bin, Programmer.TextBox_ProductFolder.Text)
-        Assert.Contains("MAX10", Programmer.ComboBox_Family.Items.Cast(Of String))
+        Assert.Equal("MAX10", Programmer.ComboBox_Family.Text)
+        Assert.Equal("ByteBlaster", Programmer.ComboBox_Cable.Text)
         Assert.False(Programmer.CheckBox_CompileProject.Checked)
         Assert.True(Programmer.CheckBox_UpdateMemory.Checked)
         Programmer.Close()

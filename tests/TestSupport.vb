@@ -5,9 +5,9 @@
 Module TestSupport
 
     ' A new workspace folder with its sys folder, made the program's workspace and the current
-    ' folder, so that C:\XISCKER lies under it.
-    Function NewWorkSpace() As String
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "xiscker-" & Guid.NewGuid().ToString("N"))
+    ' folder, so that C:\XISCKER lies under it. Its name starts with Name.
+    Function NewWorkSpace(Optional ByVal Name As String = "xiscker-") As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Name & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(Folder, "sys"))
         Directory.CreateDirectory(Path.Combine(Folder, "C:", "XISCKER"))
         Environment.CurrentDirectory = Folder
@@ -24,16 +24,16 @@ Module TestSupport
         Return Folder
     End Function
 
-    ' Runs Action while a timer answers every modal dialog it opens with Answer, and returns the
-    ' dialogs' titles.
-    Function AnswerDialogs(ByVal Action As Action, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+    ' Runs Action while a timer answers the modal dialogs it opens with Answers in turn, the last
+    ' one for the rest (OK when none is given), and returns the dialogs' titles.
+    Function AnswerDialogs(ByVal Action As Action, ParamArray Answers() As DialogResult) As List(Of String)
         Dim Titles As New List(Of String)
         Dim Closer As New Timer With {.Interval = 100}
         AddHandler Closer.Tick, Sub()
                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
                                         If Dialog.Modal Then
                                             Titles.Add(Dialog.Text)
-                                            Dialog.DialogResult = Answer
+                                            Dialog.DialogResult = If(Answers.Length = 0, DialogResult.OK, Answers(Math.Min(Titles.Count, Answers.Length) - 1))
                                         End If
                                     Next
                                 End Sub
