@@ -134,7 +134,7 @@ Partial Public Class XISCKER_ASM
         If Signed = True Then
             Try
                 num = CInt(strOP)
-                nBits = CByte(NumOfBits - 1)
+                nBits = NumOfBits - 1
             Catch ex As Exception
                 Str2Bin = "%"
                 ' Each failure appends one numbered line to the error box and bumps the shared
@@ -147,7 +147,7 @@ Partial Public Class XISCKER_ASM
             Try
                 ' Negative or non-numeric text throws here and is reported as an invalid operand.
                 num = Convert.ToUInt32(strOP)
-                nBits = CByte(NumOfBits)
+                nBits = NumOfBits
             Catch ex2 As Exception
                 Str2Bin = "%"
                 TextBox_Error.Text = TextBox_Error.Text & ErrorCounter & vbTab & strOP & " isn't a valid operand " & vbNewLine
@@ -158,25 +158,25 @@ Partial Public Class XISCKER_ASM
         BINSum = ""
         ' Out-of-range values produce the text "min" or "max" rather than bits, and nothing is
         ' added to the error box.
-        If num < -(2 ^ CDbl(nBits)) Then
+        If num < -2 ^ nBits Then
             BINSum = "min"
-        ElseIf num > (2 ^ CDbl(nBits) - 1) Then
+        ElseIf num > 2 ^ nBits - 1 Then
             BINSum = "max"
         Else
             ' Two's complement for negatives: emit the sign bit, then the low nBits bits of num +
             ' 2^nBits. For -1 in 16 bits, 32767 yields fifteen ones after the leading "1".
             If Signed And num < 0 Then
                 BINSum = "1"
-                num = CInt(num + 2 ^ CDbl(nBits))
-                C = 2 ^ CDbl(nBits - 1)
+                num = num + 2 ^ nBits
+                C = 2 ^ (nBits - 1)
             Else
-                C = 2 ^ (CDbl(NumOfBits) - 1)
+                C = 2 ^ (NumOfBits - 1)
             End If
             ' Emits one digit per power of two from C down to 1, most significant first. For 5 in
             ' 4 bits the digits are 0, 1, 0, 1, giving "0101".
             While C >= 1
                 BINSum = BINSum & Fix(num / C)
-                num = CInt(num - C * Fix(num / C))
+                num = num - C * Fix(num / C)
                 C = C / 2
             End While
             If BINSum.Length < NumOfBits Then
