@@ -499,8 +499,7 @@ Partial Public Class XISCKER_ASM
                 ' same way.
                 If LCase(text) = "lib" Then 'equ array conf
                     ' Include paths are always relative to WorkSpaceFolder.
-                    Dim stfile As String = WorkSpaceFolder & "\" & operand
-                    Dim Lines() As Object = Split(ReadFile(stfile), vbNewLine)
+                    Dim Lines() As Object = Split(ReadFile(WorkSpaceFolder & "\" & operand), vbNewLine)
                     For k As Integer = 0 To Lines.Length - 1
                         'Reading lib file data
                         text = SplitInstructionField(Lines(k), operand, " ", True, operand)

@@ -26,7 +26,6 @@ Partial Public Class XISCKER_ASM
     End Sub
     Private Sub LoadAsmSession()
         Dim Sessions() As String
-        Dim ex As Exception
         Try
             ' A missing file, unreadable file, or fewer than four lines throws here or at a later
             ' index. The catch then rewrites the session from the current state. Fields assigned
@@ -47,7 +46,7 @@ Partial Public Class XISCKER_ASM
             ' The workspace is assigned last, after both files loaded, so the folder used to find
             ' this session stays in effect while reading it.
             WorkSpaceFolder = Sessions(3)
-        Catch ex
+        Catch ex As Exception
             SaveAsmSession()
         End Try
     End Sub

@@ -24,27 +24,17 @@ Public Class XISCKER_Programmer
     ''' per line.
     ''' </summary>
     Private Sub CreateItemsFiles(Optional ByVal WhatFile As String = "")
-        Dim src As String
-
         Select Case WhatFile
             Case "AlteraFamily"
-                src = "CycloneIVE"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", src)
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", "CycloneIVE")
             Case "AlteraCable"
-                src = "USB-Blaster"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", src)
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", "USB-Blaster")
             Case "XilinxFamily"
-                src = "xc3s700a-fg484-4"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", src)
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", "xc3s700a-fg484-4")
             Case Else
-                src = "CycloneIVE"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", src)
-
-                src = "USB-Blaster"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", src)
-
-                src = "xc3s700a-fg484-4"
-                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", src)
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraFamilyItems.item", "CycloneIVE")
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\AlteraCableItems.item", "USB-Blaster")
+                XISCKER_ASM.WriteFile(XISCKER_ASM.WorkSpaceFolder & "\sys\XilinxFamilyItems.item", "xc3s700a-fg484-4")
         End Select
     End Sub
 
