@@ -72,23 +72,23 @@ Partial Public Class XISCKER_ASM
     ''' </summary>
     Function NumericalBase(ByVal Number As String, ByVal Ciscker As Boolean)
 
-        Dim [Operator] As Char
-        [Operator] = LCase(Number.Last)
-        Dim i As Byte = 10
+        Dim Suffix As Char
+        Suffix = LCase(Number.Last)
+        Dim ResultBase As Byte = 10
         If Ciscker Then
-            i = 16
+            ResultBase = 16
         Else
-            i = 10
+            ResultBase = 10
         End If
         Try
-            If [Operator] = "h" Then
-                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 16), i)
-            ElseIf [Operator] = "b" Then
-                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 2), i)
-            ElseIf [Operator] = "o" Then
-                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 8), i)
+            If Suffix = "h" Then
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 16), ResultBase)
+            ElseIf Suffix = "b" Then
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 2), ResultBase)
+            ElseIf Suffix = "o" Then
+                Return Convert.ToString(Convert.ToUInt16(Number.Remove(Number.Length - 1), 8), ResultBase)
             Else
-                Return Convert.ToString(Convert.ToUInt16(Number, 10), i)
+                Return Convert.ToString(Convert.ToUInt16(Number, 10), ResultBase)
             End If
         Catch ex As Exception
             Return Number

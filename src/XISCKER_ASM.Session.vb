@@ -124,7 +124,7 @@ Partial Public Class XISCKER_ASM
         reader.Close()
     End Function
 
-    Private Sub FileToolMenuItem_MachineCode_Click(sender As Object, e As EventArgs) Handles ToolMenuItem_MemoryIni.Click
+    Private Sub ToolMenuItem_MemoryIni_Click(sender As Object, e As EventArgs) Handles ToolMenuItem_MemoryIni.Click
         MemorySaveFileClick()
     End Sub
 End Class
