@@ -386,7 +386,7 @@ Partial Public Class XISCKER_ASM
         For i As Integer = 0 To text.Length - 1
             'Eliminar espacios en blanco antes y despues del comando colocado.
             'Eliminar tabs
-            text(i) = Trim(Replace(text(i), Chr(9), Chr(32)))
+            text(i) = Trim(Replace(text(i), vbTab, " "))
             'count the numbers blank lines and comment lines
             If text(i) = "" Then 'it has white spaces
                 ' Blank lines are tested first because First on an empty String throws. The tests
