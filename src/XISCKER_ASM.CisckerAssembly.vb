@@ -315,8 +315,9 @@ Partial Public Class XISCKER_ASM
                 Next counter
                 TextBox_MIF.Text &= "[" & Hex(MemoryAddressCounter + OffsetAddress) & "..7FFF]  :  00;" & vbNewLine & "END;"
             Else
-                ' 32-bit words, 16384 deep, decimal addresses, binary data, one entry per line
-                ' without addresses. The fill range starts at the source instruction count.
+                ' 32-bit words, 16384 deep, decimal addresses, binary data, one entry a line as
+                ' RiscAssemblyProcess stored it, with its address. The fill range starts at the
+                ' source instruction count.
                 TextBox_MIF.Text = "WIDTH=32;" & vbNewLine & "DEPTH=16384;" & vbNewLine & "ADDRESS_RADIX=DEC;" & vbNewLine & "DATA_RADIX=BIN;" & vbNewLine & "CONTENT BEGIN" & vbNewLine
                 For counter = 0 To MemoryAddressCounter - 1
                     TextBox_MIF.Text &= MachineCode(counter) & vbNewLine

@@ -518,7 +518,7 @@ Partial Public Class XISCKER_ASM
 
     ''' <summary>
     ''' Splits a hex string into the low byte (index 0) and the high byte (index 1), each two
-    ''' characters and zero-padded. "A" gives {"0A","00"}, "1F3" gives {"F3","01"", and "12345"
+    ''' characters and zero-padded. "A" gives {"0A","00"}, "1F3" gives {"F3","01"}, and "12345"
     ''' gives {"45","23"}. Only the last four digits are used.
     ''' </summary>
     Function HexToTwoBytes(ByVal opr As String)
